@@ -1,0 +1,222 @@
+Imports System.Data.SqlClient
+
+
+Public Class CD_conexion
+    Private cnn As SqlConnection
+
+    Sub New()
+        cnn = New SqlConnection("Server=203.0.113.10;Database=Nomina;User Id=sa; Password=<password>;")
+    End Sub
+
+    Sub Abrir()
+
+        Try
+            If cnn.State = ConnectionState.Closed Then
+                cnn.Open()
+                MsgBox("Conectado", MsgBoxStyle.Information)
+            End If
+        Catch ex As Exception
+            MsgBox(ex, MsgBoxStyle.Information)
+        End Try
+
+    End Sub
+    Sub Cerrar()
+
+        Try
+
+            If cnn.State = ConnectionState.Open Then
+                cnn.Close()
+                MsgBox("Desconectado", MsgBoxStyle.Information)
+            End If
+        Catch ex As Exception
+            MsgBox(ex, MsgBoxStyle.Information)
+        End Try
+
+    End Sub
+
+    Function validar(dato1 As String, dato2 As String) As Boolean
+        Dim val As Boolean
+        Try
+            cnn.Open()
+            Dim query As String = "SELECT Count(nom) as Total  FROM usuarios WHERE (rut = @rut AND pw = @pw)"
+            Dim cms As New SqlCommand(query, cnn)
+            cms.Parameters.AddWithValue("@rut", If(dato1, ""))
+            cms.Parameters.AddWithValue("@pw", If(dato2, ""))
+            Dim dr As SqlDataReader = cms.ExecuteReader()
+
+            While dr.Read()
+                If dr(0) = 1 Then
+                    val = True
+                Else
+                    val = False
+                End If
+            End While
+            dr.Close()
+        Catch ex As Exception
+            MsgBox(ex.ToString)
+        End Try
+        Return val
+    End Function
+
+    Function Seleccionar(query As String) As System.Data.DataTable
+        Dim dt As System.Data.DataTable
+        dt = New System.Data.DataTable()
+        Try
+            cnn.Open()
+            Dim cms As New SqlCommand(query, cnn)
+            Dim dr As SqlDataReader = cms.ExecuteReader()
+
+            dt.Load(dr)
+            cnn.Close()
+            Return dt
+        Catch ex As Exception
+            MessageBox.Show("Problemas al seleccionar")
+            Return dt
+        End Try
+
+    End Function
+    Function aleatorio(query As String) As String
+        Dim dt As String = ""
+
+        Try
+            cnn.Open()
+            Dim cms As New SqlCommand(query, cnn)
+            Dim dr As SqlDataReader = cms.ExecuteReader()
+
+            While dr.Read()
+                dt = dr(0)
+            End While
+        Catch ex As Exception
+            MessageBox.Show("Problemas al seleccionar")
+        End Try
+        Return dt
+    End Function
+    Function Contar(query As String) As String
+        Dim dt As String = ""
+        Try
+            cnn.Open()
+            Dim cms As New SqlCommand(query, cnn)
+            Dim dr As SqlDataReader = cms.ExecuteReader()
+
+            While dr.Read()
+                dt = dr(0).ToString()
+            End While
+            Return dt
+        Catch ex As Exception
+            MessageBox.Show("Problemas al seleccionar")
+            Return dt
+        End Try
+    End Function
+    Function modificar(query As String) As Integer
+        Dim fila As Integer
+        Try
+            cnn.Open()
+            Dim cms As New SqlCommand(query, cnn)
+            fila = cms.ExecuteNonQuery()
+            cnn.Close()
+            Return fila
+        Catch ex As Exception
+            MessageBox.Show("Problemas al actualizar")
+            Return fila
+        End Try
+    End Function
+    Function perfil(dato1 As String, dato2 As String) As String
+        Dim per As String = ""
+        Try
+            cnn.Open()
+            Dim query As String = "SELECT perfil as Total  FROM usuarios WHERE (rut = @rut AND pw = @pw)"
+            Dim cms As New SqlCommand(query, cnn)
+            cms.Parameters.AddWithValue("@rut", If(dato1, ""))
+            cms.Parameters.AddWithValue("@pw", If(dato2, ""))
+            Dim dr As SqlDataReader = cms.ExecuteReader()
+
+            While dr.Read()
+                per = dr(0)
+
+            End While
+            dr.Close()
+        Catch ex As Exception
+            MsgBox(ex.ToString)
+        End Try
+        Return per
+    End Function
+
+    Function Actualizar(query As String) As Integer
+        Dim fila As Integer
+        Try
+            cnn.Open()
+            Dim cms As New SqlCommand(query, cnn)
+            fila = cms.ExecuteNonQuery()
+            cnn.Close()
+            Return fila
+        Catch ex As Exception
+            MessageBox.Show("Problemas al actualizar")
+            Return fila
+        End Try
+    End Function
+
+    Function Agregar(query As String) As Integer
+        Dim fila As Integer
+        Try
+            cnn.Open()
+            Dim cms As New SqlCommand(query, cnn)
+            fila = cms.ExecuteNonQuery()
+            cnn.Close()
+            Return fila
+        Catch ex As Exception
+            MessageBox.Show("Problemas al actualizar")
+            Return fila
+        End Try
+    End Function
+
+    Function buscarOrden(query As String) As Boolean
+        Dim dt As Integer
+        Try
+            cnn.Open()
+            Dim cms As New SqlCommand(query, cnn)
+            Dim dr As SqlDataReader = cms.ExecuteReader()
+
+            While dr.Read()
+                dt = dr(0)
+
+            End While
+        Catch ex As Exception
+            MessageBox.Show("Problemas al seleccionar")
+
+        End Try
+        If (dt > 0) Then
+            Return True
+        Else
+            Return False
+        End If
+    End Function
+    Function tipoPerfil(query As String) As String
+        Dim dt As String = ""
+        Try
+            cnn.Open()
+            Dim cms As New SqlCommand(query, cnn)
+            Dim dr As SqlDataReader = cms.ExecuteReader()
+            While dr.Read()
+                dt = dr(0)
+            End While
+        Catch ex As Exception
+            MessageBox.Show("Problemas al seleccionar")
+        End Try
+        Return Convert.ToString(dt)
+    End Function
+
+    Function Insertar(query As String) As Integer
+        Dim fila As Integer
+        Try
+            cnn.Open()
+            Dim cms As New SqlCommand(query, cnn)
+            fila = cms.ExecuteNonQuery()
+            cnn.Close()
+            Return fila
+        Catch ex As Exception
+            MessageBox.Show("Problemas al actualizar")
+            Return fila
+        End Try
+    End Function
+
+End Class

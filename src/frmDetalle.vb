@@ -1,0 +1,23 @@
+Public Class frmDetalle
+    Private Sub frmDetalle_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
+        ' Disabled boxes still show any Text assigned from code.
+        DesactivarBotones()
+    End Sub
+
+    Private Sub BtnAplicar_Click(sender As System.Object, e As System.EventArgs) Handles BtnAplicar.Click
+
+    End Sub
+
+    ''' <summary>
+    ''' Locks only the five identification boxes; ComboBox1 and txtObs stay editable.
+    ''' </summary>
+    Sub DesactivarBotones()
+        txtOrden.Enabled = False
+        txtRut.Enabled = False
+        txtCustomer.Enabled = False
+        txtPagare.Enabled = False
+        txtSkp.Enabled = False
+
+    End Sub
+
+End Class
