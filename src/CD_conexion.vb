@@ -5,7 +5,7 @@ Public Class CD_conexion
     Private cnn As SqlConnection
 
     Sub New()
-        cnn = New SqlConnection("Server=203.0.113.10;Database=Nomina;User Id=sa; Password=<password>;")
+        cnn = New SqlConnection(My.Settings.NominaConnectionString)
     End Sub
 
     Sub Abrir()

@@ -2,7 +2,7 @@ Imports System.Data.SqlClient
 Imports System.IO
 Imports System.Data.OleDb
 Public Class FrmCargarDatosSAC
-    Public cnn As New SqlConnection("Server=203.0.113.10;Database=Nomina;User Id=<usuario>; Password=<contraseña>;") 'Crear Instancia de Conexion; pasamos la cadena; Ojo el punto y coma (;) al final de la Cadena, antes del doble apóstrofo
+    Public cnn As New SqlConnection(My.Settings.NominaConnectionString) 'Crear Instancia de Conexion; pasamos la cadena; Ojo el punto y coma (;) al final de la Cadena, antes del doble apóstrofo
 
     Private Sub BtnImportar_Click(sender As Object, e As EventArgs) Handles BtnImportar.Click
         Dim dlgArchivo As New OpenFileDialog
@@ -50,7 +50,7 @@ Public Class FrmCargarDatosSAC
     Private Sub BtnEnviar_Click(sender As Object, e As EventArgs) Handles BtnEnviar.Click
 
         If DataGridView1.Rows.Count > 0 Then
-            Dim cnn As New SqlConnection("Server=203.0.113.10;Database=Nomina;User Id=<usuario>; Password=<contraseña>;")
+            Dim cnn As New SqlConnection(My.Settings.NominaConnectionString)
             ' The column list must stay in the same order as cells 0 to 21. A grid with fewer than
             ' 22 columns throws at row.Cells, and the loop stops there.
             Dim cmd As New SqlCommand("INSERT INTO SAC_TMP (nsac, rutC, nomC, tiporeq, produc, tipoOp, DetalleOp, rutIng, nomIng, EtapaAct, fchInicioEtapa, fchPlazoGes, estadoCaraSLA, nomUnidad, codUnidad, fchReq, fchCompCli, EstadoCC, GerenciaRes, Subgerencia, UniResp, DeptoResp) VALUES (@parametro1,@parametro2,@parametro3,@parametro4,@parametro5,@parametro6,@parametro7,@parametro8,@parametro9,@parametro10,@parametro11,@parametro12,@parametro13,@parametro14,@parametro15,@parametro16,@parametro17,@parametro18,@parametro19,@parametro20,@parametro21,@parametro22)", cnn)

@@ -52,7 +52,7 @@ Public Class frmCargaDatos
     'Boton para insertar los datos en la SQL Server
     Private Sub btnCargarDatos_Click(sender As Object, e As EventArgs) Handles btnCargarDatos.Click
         'Conexión con la base de datos  
-        Dim conn As New SqlConnection("Server=203.0.113.10;Database=Nomina;User Id=sa; Password=<password>;")
+        Dim conn As New SqlConnection(My.Settings.NominaConnectionString)
         Dim cmd As New SqlCommand("INSERT INTO Nomina (Usuario,ORDEN,RUT,PAGARE,CUSTOMER_ID,SKP_BOX_N) VALUES (@parametro1,@parametro2,@parametro3,@parametro4,@parametro5,@parametro6)", conn)
 
 

@@ -13,7 +13,7 @@ Public Class frmHabilitarOrden
     End Sub
 
     Private Sub btnHabilitar_Click(sender As Object, e As EventArgs) Handles btnHabilitar.Click
-        Dim conex As New SqlConnection("Server=203.0.113.10;Database=Nomina;User Id=sa; Password=<password>;")
+        Dim conex As New SqlConnection(My.Settings.NominaConnectionString)
         ' @parametro1 carries the row's estado cell, so only rows where staff typed "1" match;
         ' other rows run the update but change nothing.
         Dim habilitar As New SqlCommand("UPDATE Nomina_Disponible SET estado = '1',fechaActivada = @parametro3 WHERE @parametro1 like '1' and orden like @parametro2", conex)
@@ -75,7 +75,7 @@ Public Class frmHabilitarOrden
     End Sub
 
     Private Sub btnCapturar_Click(sender As Object, e As EventArgs) Handles btnCapturar.Click
-        Dim conex As New SqlConnection("Server=203.0.113.10; Database=Nomina;User Id=sa; Password=<password>;")
+        Dim conex As New SqlConnection(My.Settings.NominaConnectionString)
         Dim Procedure As New SqlCommand("ListadoOrdenes", conex)
         Procedure.CommandType = CommandType.StoredProcedure
         Procedure.Connection.Open()

@@ -1,6 +1,6 @@
 Imports System.Data.SqlClient
 Public Class frmProcesaDatos
-    Public cnn As New SqlConnection("Server=203.0.113.10;Database=Nomina;User Id=sa; Password=<password>;")
+    Public cnn As New SqlConnection(My.Settings.NominaConnectionString)
     Private Sub btnFiltrar_Click(sender As Object, e As EventArgs) Handles btnFiltrar.Click
         btnCapturar.Enabled = False
         ConsultarOrden(txtOrden.Text, txtRutEjecutivo.Text)
