@@ -1,0 +1,78 @@
+Imports System.Reflection
+
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+''' <summary>
+''' Base de las pruebas: arranca una vez, dentro del proceso, el sustituto de SQL Server con
+''' src/Nomina.sql; vacía las tablas antes de cada prueba; cierra cada mensaje que el programa
+''' muestra guardando su texto, y responde los diálogos de archivo con <see cref="Archivo"/>.
+''' </summary>
+Public MustInherit Class Prueba
+    Implements IDisposable
+
+    Private Shared iniciado As Boolean
+    Protected ReadOnly Mensajes As New List(Of String)
+    Protected Archivo As String
+    Private ReadOnly reloj As New Timer With {.Interval = 50}
+
+    Sub New()
+        If Not iniciado Then
+            SqlServer.Servidor.Iniciar({IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Nomina.sql")})
+            iniciado = True
+        End If
+        Sql("DELETE FROM usuarios; DELETE FROM Nomina; DELETE FROM Nomina_Disponible; DELETE FROM SAC_TMP")
+        AddHandler reloj.Tick, AddressOf Revisar
+        reloj.Start()
+    End Sub
+
+    Protected Shared Function Sql(consulta As String) As DataTable
+        Using conexion As New SqlConnection("Server=127.0.0.1;Database=Nomina;User Id=sa;Password=nomina")
+            conexion.Open()
+            Dim tabla As New DataTable
+            tabla.Load(New SqlCommand(consulta, conexion).ExecuteReader())
+            Return tabla
+        End Using
+    End Function
+
+    ''' <summary>Ingresa por frmLogin como lo hace el programa y devuelve la ventana que abre.</summary>
+    Protected Function Ingresar(rut As String, clave As String) As Form
+        Dim login As New frmLogin
+        login.Show()
+        login.txtRut.Text = rut
+        login.txtPassword.Text = clave
+        login.btnIngresar.PerformClick()
+        Return Abiertos().FirstOrDefault(Function(f) f IsNot login)
+    End Function
+
+    Protected Shared Function Abiertos() As List(Of Form)
+        Return Application.OpenForms.Cast(Of Form)().Where(Function(f) f.Visible).ToList()
+    End Function
+
+    Private Sub Revisar(sender As Object, e As EventArgs)
+        For Each f In Application.OpenForms.Cast(Of Form)().ToList()
+            If f.GetType().Name = "MessageBoxForm" Then
+                Mensajes.Add(CStr(Campo(f, "msgbox_text")))
+                f.Close()
+            ElseIf f.GetType().Name = "DialogForm" Then
+                Dim dialogo = Campo(f, "owner")
+                CType(Campo(dialogo, "fileNameComboBox"), ComboBox).Text = Archivo
+                CType(Campo(dialogo, "openSaveButton"), Button).PerformClick()
+            End If
+        Next
+    End Sub
+
+    Private Shared Function Campo(objeto As Object, nombre As String) As Object
+        Dim tipo = objeto.GetType()
+        While tipo.GetField(nombre, BindingFlags.NonPublic Or BindingFlags.Instance) Is Nothing
+            tipo = tipo.BaseType
+        End While
+        Return tipo.GetField(nombre, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(objeto)
+    End Function
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        reloj.Stop()
+        For Each f In Application.OpenForms.Cast(Of Form)().ToList()
+            f.Dispose()
+        Next
+    End Sub
+End Class
