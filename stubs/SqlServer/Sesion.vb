@@ -167,8 +167,9 @@ Public Class TdsEscritor
         w.Write(CUShort(lector.FieldCount))
         For i = 0 To lector.FieldCount - 1
             Dim columna = i
-            entero(i) = If(filas.Count = 0, lector.GetFieldType(i) Is GetType(Long),
-                           filas.TrueForAll(Function(f) IsDBNull(f(columna)) OrElse TypeOf f(columna) Is Long OrElse TypeOf f(columna) Is Integer))
+            Dim valores = filas.Select(Function(f) f(columna)).Where(Function(v) Not IsDBNull(v)).ToList()
+            entero(i) = If(valores.Count = 0, {GetType(Long), GetType(Integer)}.Contains(lector.GetFieldType(i)),
+                           valores.TrueForAll(Function(v) TypeOf v Is Long OrElse TypeOf v Is Integer))
             w.Write(0UI)
             w.Write(CUShort(&H9))
             If entero(i) Then

@@ -40,9 +40,27 @@ Public MustInherit Class Prueba
         login.Show()
         login.txtRut.Text = rut
         login.txtPassword.Text = clave
+        Dim antes = Abiertos()
         login.btnIngresar.PerformClick()
-        Return Abiertos().FirstOrDefault(Function(f) f IsNot login)
+        Return Abiertos().Except(antes).FirstOrDefault()
     End Function
+
+    Protected Function ComoAdministrador() As frmMenu
+        Sql("INSERT INTO usuarios VALUES ('1-9', 'admin', 'Ana', 'Administrador')")
+        Return Ingresar("1-9", "admin")
+    End Function
+
+    Protected Function ComoUsuario() As frmProcesaDatos
+        Sql("INSERT INTO usuarios VALUES ('2-7', 'clave', 'Luis', 'usuario')")
+        Return Ingresar("2-7", "clave")
+    End Function
+
+    ''' <summary>Pone en Nomina una fila por pagaré de la orden, con RUT "R" y el pagaré.</summary>
+    Protected Shared Sub Pagares(orden As String, usuario As String, ParamArray pagares As String())
+        For Each p In pagares
+            Sql("INSERT INTO Nomina (Usuario, ORDEN, RUT, PAGARE) VALUES ('" & usuario.Replace("'", "''") & "', '" & orden.Replace("'", "''") & "', 'R" & p.Replace("'", "''") & "', '" & p.Replace("'", "''") & "')")
+        Next
+    End Sub
 
     Protected Shared Function Abiertos() As List(Of Form)
         Return Application.OpenForms.Cast(Of Form)().Where(Function(f) f.Visible).ToList()

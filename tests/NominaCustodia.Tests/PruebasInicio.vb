@@ -14,15 +14,13 @@ Public Class PruebasInicio
 
     <Fact>
     Sub AdministradorIngresaAlMenu()
-        Sql("INSERT INTO usuarios VALUES ('1-9', 'admin', 'Ana', 'Administrador')")
-        Assert.IsType(Of frmMenu)(Ingresar("1-9", "admin"))
+        Assert.IsType(Of frmMenu)(ComoAdministrador())
         Assert.Empty(Mensajes)
     End Sub
 
     <Fact>
     Sub UsuarioIngresaAProcesarConSuRut()
-        Sql("INSERT INTO usuarios VALUES ('2-7', 'clave', 'Luis', 'usuario')")
-        Dim procesa = Assert.IsType(Of frmProcesaDatos)(Ingresar("2-7", "clave"))
+        Dim procesa = Assert.IsType(Of frmProcesaDatos)(ComoUsuario())
         Assert.Equal("2-7", procesa.ToolStripStatusLabel2.Text)
     End Sub
 
@@ -35,8 +33,7 @@ Public Class PruebasInicio
 
     <Fact>
     Sub CadaBotonDelMenuAbreSuFormulario()
-        Sql("INSERT INTO usuarios VALUES ('1-9', 'admin', 'Ana', 'Administrador')")
-        Dim menu As frmMenu = Ingresar("1-9", "admin")
+        Dim menu = ComoAdministrador()
         menu.btnCargaDatos.PerformClick()
         menu.btnCargarSAC.PerformClick()
         menu.btnHabilitarOrden.PerformClick()

@@ -1,28 +1,15 @@
 Public Class PruebasOrdenes
     Inherits Prueba
 
-    ''' <summary>Ingresa como Administrador y abre el formulario T desde el menú.</summary>
-    Private Function DesdeMenu(Of T As Form)(boton As Func(Of frmMenu, Button)) As T
-        Sql("INSERT INTO usuarios VALUES ('1-9', 'admin', 'Ana', 'Administrador')")
-        boton(Ingresar("1-9", "admin")).PerformClick()
-        Return Abiertos().OfType(Of T)().Single()
+    Private Function AbrirHabilitarOrden() As frmHabilitarOrden
+        ComoAdministrador().btnHabilitarOrden.PerformClick()
+        Return Abiertos().OfType(Of frmHabilitarOrden)().Single()
     End Function
-
-    Private Function ComoUsuario() As frmProcesaDatos
-        Sql("INSERT INTO usuarios VALUES ('2-7', 'clave', 'Luis', 'usuario')")
-        Return Ingresar("2-7", "clave")
-    End Function
-
-    Private Shared Sub Pagares(orden As String, usuario As String, ParamArray pagares As String())
-        For Each p In pagares
-            Sql("INSERT INTO Nomina (Usuario, ORDEN, RUT, PAGARE) VALUES ('" & usuario & "', '" & orden.Replace("'", "''") & "', 'R" & p & "', '" & p & "')")
-        Next
-    End Sub
 
     <Fact>
     Sub HabilitarOrdenListaPendientesYHabilitaLasMarcadas()
         Sql("INSERT INTO Nomina_Disponible (orden, estado) VALUES ('100', NULL); INSERT INTO Nomina_Disponible (orden, estado) VALUES ('200', NULL); INSERT INTO Nomina_Disponible (orden, estado) VALUES ('300', 1)")
-        Dim habilitar = DesdeMenu(Of frmHabilitarOrden)(Function(m) m.btnHabilitarOrden)
+        Dim habilitar = AbrirHabilitarOrden()
         Assert.Equal("Total registros encontrados: 2", habilitar.lbltotalReg.Text)
         Assert.True(habilitar.btnHabilitar.Enabled)
         Assert.Equal(2, habilitar.DataGridView1.Rows.Count)
@@ -40,7 +27,7 @@ Public Class PruebasOrdenes
 
     <Fact>
     Sub HabilitarOrdenSinPendientesDejaLosBotonesApagados()
-        Dim habilitar = DesdeMenu(Of frmHabilitarOrden)(Function(m) m.btnHabilitarOrden)
+        Dim habilitar = AbrirHabilitarOrden()
         Assert.Equal("Total registros encontrados: 0", habilitar.lbltotalReg.Text)
         Assert.False(habilitar.btnHabilitar.Enabled)
         Assert.False(habilitar.btnMostrar.Enabled)
@@ -51,7 +38,7 @@ Public Class PruebasOrdenes
         Pagares("100", "2-7", "P1", "P2")
         Pagares("200", "2-7", "P3")
         Sql("INSERT INTO Nomina_Disponible (orden, estado) VALUES ('200', 1)")
-        Dim habilitar = DesdeMenu(Of frmHabilitarOrden)(Function(m) m.btnHabilitarOrden)
+        Dim habilitar = AbrirHabilitarOrden()
         habilitar.btnCapturar.PerformClick()
         Assert.Equal("100", habilitar.DataGridView1.Rows.Cast(Of DataGridViewRow)().Single().Cells("orden").Value)
         Assert.Equal("Total registros encontrados: 1", habilitar.lbltotalReg.Text)
@@ -60,7 +47,7 @@ Public Class PruebasOrdenes
 
     <Fact>
     Sub CalendarioPoneLaFechaDeActivacion()
-        Dim habilitar = DesdeMenu(Of frmHabilitarOrden)(Function(m) m.btnHabilitarOrden)
+        Dim habilitar = AbrirHabilitarOrden()
         Dim fecha = New Date(2026, 3, 9)
         habilitar.MonthCalendar1.SetDate(fecha)
         GetType(MonthCalendar).GetMethod("OnDateSelected", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(habilitar.MonthCalendar1, {New DateRangeEventArgs(fecha, fecha)})
