@@ -5,7 +5,8 @@ Public Class frmDetalle
     End Sub
 
     Private Sub BtnAplicar_Click(sender As System.Object, e As System.EventArgs) Handles BtnAplicar.Click
-
+        ' Acepta el diálogo; frmProcesaDatos aplica la Recepción y la Observación a su fila.
+        Me.DialogResult = DialogResult.OK
     End Sub
 
     ''' <summary>

@@ -156,6 +156,24 @@ Public Class frmProcesaDatos
         cnn.Close()
     End Sub
 
+    Private Sub DataGridView1_CellDoubleClick(sender As Object, e As DataGridViewCellEventArgs) Handles DataGridView1.CellDoubleClick
+        If e.RowIndex < 0 Then Return
+        Dim row As DataGridViewRow = DataGridView1.Rows(e.RowIndex)
+        Dim detalle As New frmDetalle
+        detalle.txtOrden.Text = Convert.ToString(row.Cells("orden").Value)
+        detalle.txtRut.Text = Convert.ToString(row.Cells("rut").Value)
+        detalle.txtPagare.Text = Convert.ToString(row.Cells("pagare").Value)
+        detalle.txtCustomer.Text = Convert.ToString(row.Cells("customer_id").Value)
+        detalle.txtSkp.Text = Convert.ToString(row.Cells("skp_box_n").Value)
+        detalle.ComboBox1.Text = Convert.ToString(row.Cells("Recepcion").Value)
+        detalle.txtObs.Text = Convert.ToString(row.Cells("Observacion").Value)
+        ' Como Confirmar: la fila cambia solo si se pulsó Aplicar, y Guardar la escribe en Nomina.
+        If detalle.ShowDialog(Me) = DialogResult.OK Then
+            row.Cells("Recepcion").Value = detalle.ComboBox1.Text
+            row.Cells("Observacion").Value = UCase(detalle.txtObs.Text)
+        End If
+    End Sub
+
     Private Sub txtOrden_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtOrden.KeyPress
         ' Typing an order by hand turns off random capture so it cannot replace the typed value.
         btnCapturar.Enabled = False

@@ -13,6 +13,9 @@ Public MustInherit Class Prueba
     Private Shared iniciado As Boolean
     Protected ReadOnly Mensajes As New List(Of String)
     Protected Archivo As String
+    ''' <summary>Lo que la prueba hace en el próximo diálogo modal que el programa abra.</summary>
+    Protected EnDialogo As Action(Of Form)
+    Private tratado As Form
     Private ReadOnly reloj As New Timer With {.Interval = 50}
 
     Sub New()
@@ -75,6 +78,14 @@ Public MustInherit Class Prueba
                 Dim dialogo = Campo(f, "owner")
                 CType(Campo(dialogo, "fileNameComboBox"), ComboBox).Text = Archivo
                 CType(Campo(dialogo, "openSaveButton"), Button).PerformClick()
+            ElseIf f Is tratado Then
+                f.Close()
+            ElseIf f.Modal AndAlso f.Visible AndAlso EnDialogo IsNot Nothing Then
+                ' Un diálogo que la acción deja abierto se cierra en el tic siguiente, sin aceptarlo.
+                Dim accion = EnDialogo
+                EnDialogo = Nothing
+                tratado = f
+                accion(f)
             End If
         Next
     End Sub
