@@ -14,8 +14,10 @@ Public Class PruebasInicio
 
     <Fact>
     Sub AdministradorIngresaAlMenu()
-        Assert.IsType(Of frmMenu)(ComoAdministrador())
+        Dim menu = Assert.IsType(Of frmMenu)(ComoAdministrador())
         Assert.Empty(Mensajes)
+        menu.Close()
+        Assert.Empty(Application.OpenForms)
     End Sub
 
     <Fact>
@@ -42,5 +44,19 @@ Public Class PruebasInicio
         Assert.Equal({GetType(frmMenu), GetType(frmCargaDatos), GetType(FrmCargarDatosSAC), GetType(frmHabilitarOrden), GetType(frmProcesaDatos)}, tipos)
         Assert.Equal("1-9", DirectCast(Abiertos().Last(), frmProcesaDatos).ToolStripStatusLabel2.Text)
         Assert.Empty(Mensajes)
+    End Sub
+
+    <Fact>
+    Sub ConexionAbreInsertaModificaYCierraContraElMismoServidor()
+        Dim conexion As New CD_conexion
+        conexion.Abrir()
+        conexion.Cerrar()
+        Assert.Equal({"Conectado", "Desconectado"}, Mensajes)
+        Assert.Equal(1, conexion.Insertar("INSERT INTO Nomina (ORDEN, PAGARE) VALUES ('7', 'A')"))
+        Assert.Equal(1, conexion.Agregar("INSERT INTO Nomina (ORDEN, PAGARE) VALUES ('7', 'B')"))
+        Assert.Equal(2, conexion.modificar("UPDATE Nomina SET Recepcion = 'SI' WHERE ORDEN = '7'"))
+        Assert.Equal(2, Sql("SELECT * FROM Nomina WHERE Recepcion = 'SI'").Rows.Count)
+        Assert.Equal(0, conexion.Insertar("INSERT INTO NoExiste VALUES (1)"))
+        Assert.Equal("Problemas al actualizar", Mensajes.Last())
     End Sub
 End Class
