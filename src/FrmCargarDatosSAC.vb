@@ -2,7 +2,7 @@ Imports System.Data.SqlClient
 Imports System.IO
 Imports System.Data.OleDb
 Public Class FrmCargarDatosSAC
-    Public cnn As New SqlConnection(My.Settings.NominaConnectionString) 'Crear Instancia de Conexion; pasamos la cadena; Ojo el punto y coma (;) al final de la Cadena, antes del doble apóstrofo
+    Public cnn As New SqlConnection(My.Settings.NominaConnectionString) 'Crear Instancia de Conexion; la cadena viene de la configuración
 
     Private Sub BtnImportar_Click(sender As Object, e As EventArgs) Handles BtnImportar.Click
         Dim dlgArchivo As New OpenFileDialog
