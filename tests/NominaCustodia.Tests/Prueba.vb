@@ -53,6 +53,12 @@ Public MustInherit Class Prueba
         Return Ingresar("1-9", "admin")
     End Function
 
+    ''' <summary>Ingresa como Administrador, pulsa un botón de frmMenu y devuelve el formulario que abre.</summary>
+    Protected Function DesdeMenu(Of T As Form)(boton As Func(Of frmMenu, Button)) As T
+        boton(ComoAdministrador()).PerformClick()
+        Return Abiertos().OfType(Of T)().Single()
+    End Function
+
     Protected Function ComoUsuario() As frmProcesaDatos
         Sql("INSERT INTO usuarios VALUES ('2-7', 'clave', 'Luis', 'usuario')")
         Return Ingresar("2-7", "clave")

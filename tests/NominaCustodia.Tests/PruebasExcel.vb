@@ -1,18 +1,13 @@
 Public Class PruebasExcel
     Inherits Prueba
 
-    Private Function Abrir(Of T As Form)(boton As Func(Of frmMenu, Button)) As T
-        boton(ComoAdministrador()).PerformClick()
-        Return Abiertos().OfType(Of T)().Single()
-    End Function
-
     Private Sub Elegir(archivo As String)
         Me.Archivo = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Datos", archivo)
     End Sub
 
     <Fact>
     Sub CargaDatosImportaXlsYXlsxYCargaLaNomina()
-        Dim carga = Abrir(Of frmCargaDatos)(Function(m) m.btnCargaDatos)
+        Dim carga = DesdeMenu(Of frmCargaDatos)(Function(m) m.btnCargaDatos)
         Elegir("nomina.xls")
         carga.btnImportar.PerformClick()
         Assert.Equal(3, carga.DataGridView1.Rows.Count)
@@ -32,7 +27,7 @@ Public Class PruebasExcel
 
     <Fact>
     Sub CargaDatosSinHoja1AvisaElNombreDeLaHoja()
-        Dim carga = Abrir(Of frmCargaDatos)(Function(m) m.btnCargaDatos)
+        Dim carga = DesdeMenu(Of frmCargaDatos)(Function(m) m.btnCargaDatos)
         Elegir("sac.xlsx")
         carga.btnImportar.PerformClick()
         Assert.Equal({"Error en el nombre de la hoja"}, Mensajes)
@@ -41,7 +36,7 @@ Public Class PruebasExcel
 
     <Fact>
     Sub CargarSacImportaCuentaYEnviaASacTmp()
-        Dim sac = Abrir(Of FrmCargarDatosSAC)(Function(m) m.btnCargarSAC)
+        Dim sac = DesdeMenu(Of FrmCargarDatosSAC)(Function(m) m.btnCargarSAC)
         Elegir("sac.xlsx")
         sac.BtnImportar.PerformClick()
         Assert.Equal("Total de Registros leidos: 2", sac.LblTotalReg.Text)
@@ -54,7 +49,7 @@ Public Class PruebasExcel
 
     <Fact>
     Sub CargarSacSinFilasDiceSinDatos()
-        Dim sac = Abrir(Of FrmCargarDatosSAC)(Function(m) m.btnCargarSAC)
+        Dim sac = DesdeMenu(Of FrmCargarDatosSAC)(Function(m) m.btnCargarSAC)
         sac.BtnEnviar.PerformClick()
         Assert.Equal({"sin Datos!"}, Mensajes)
         Assert.Equal(0, Sql("SELECT * FROM SAC_TMP").Rows.Count)

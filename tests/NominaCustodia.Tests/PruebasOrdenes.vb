@@ -1,15 +1,10 @@
 Public Class PruebasOrdenes
     Inherits Prueba
 
-    Private Function AbrirHabilitarOrden() As frmHabilitarOrden
-        ComoAdministrador().btnHabilitarOrden.PerformClick()
-        Return Abiertos().OfType(Of frmHabilitarOrden)().Single()
-    End Function
-
     <Fact>
     Sub HabilitarOrdenListaPendientesYHabilitaLasMarcadas()
         Sql("INSERT INTO Nomina_Disponible (orden, estado) VALUES ('100', NULL); INSERT INTO Nomina_Disponible (orden, estado) VALUES ('200', NULL); INSERT INTO Nomina_Disponible (orden, estado) VALUES ('300', 1)")
-        Dim habilitar = AbrirHabilitarOrden()
+        Dim habilitar = DesdeMenu(Of frmHabilitarOrden)(Function(m) m.btnHabilitarOrden)
         Assert.Equal("Total registros encontrados: 2", habilitar.lbltotalReg.Text)
         Assert.True(habilitar.btnHabilitar.Enabled)
         Assert.Equal(2, habilitar.DataGridView1.Rows.Count)
@@ -27,7 +22,7 @@ Public Class PruebasOrdenes
 
     <Fact>
     Sub HabilitarOrdenSinPendientesDejaLosBotonesApagados()
-        Dim habilitar = AbrirHabilitarOrden()
+        Dim habilitar = DesdeMenu(Of frmHabilitarOrden)(Function(m) m.btnHabilitarOrden)
         Assert.Equal("Total registros encontrados: 0", habilitar.lbltotalReg.Text)
         Assert.False(habilitar.btnHabilitar.Enabled)
         Assert.False(habilitar.btnMostrar.Enabled)
@@ -38,7 +33,7 @@ Public Class PruebasOrdenes
         Pagares("100", "2-7", "P1", "P2")
         Pagares("200", "2-7", "P3")
         Sql("INSERT INTO Nomina_Disponible (orden, estado) VALUES ('200', 1)")
-        Dim habilitar = AbrirHabilitarOrden()
+        Dim habilitar = DesdeMenu(Of frmHabilitarOrden)(Function(m) m.btnHabilitarOrden)
         habilitar.btnCapturar.PerformClick()
         Assert.Equal("100", habilitar.DataGridView1.Rows.Cast(Of DataGridViewRow)().Single().Cells("orden").Value)
         Assert.Equal("Total registros encontrados: 1", habilitar.lbltotalReg.Text)
@@ -47,7 +42,7 @@ Public Class PruebasOrdenes
 
     <Fact>
     Sub CalendarioPoneLaFechaDeActivacion()
-        Dim habilitar = AbrirHabilitarOrden()
+        Dim habilitar = DesdeMenu(Of frmHabilitarOrden)(Function(m) m.btnHabilitarOrden)
         Dim fecha = New Date(2026, 3, 9)
         habilitar.MonthCalendar1.SetDate(fecha)
         GetType(MonthCalendar).GetMethod("OnDateSelected", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(habilitar.MonthCalendar1, {New DateRangeEventArgs(fecha, fecha)})

@@ -1,11 +1,6 @@
 Public Class PruebasProcesa
     Inherits Prueba
 
-    Private Function ProcesaDelAdministrador() As frmProcesaDatos
-        ComoAdministrador().btnProcesaDatos.PerformClick()
-        Return Abiertos().OfType(Of frmProcesaDatos)().Single()
-    End Function
-
     Private Shared Sub Filtrar(procesa As frmProcesaDatos, orden As String)
         procesa.txtOrden.Text = orden
         procesa.btnFiltrar.PerformClick()
@@ -41,7 +36,7 @@ Public Class PruebasProcesa
         Pagares("100", "1-9", "P1", "P2")
         Pagares("200", "1-9", "P3")
         Sql("INSERT INTO Nomina_Disponible (orden, estado) VALUES ('100', 1); INSERT INTO Nomina_Disponible (orden, estado) VALUES ('200', 2)")
-        Dim procesa = ProcesaDelAdministrador()
+        Dim procesa = DesdeMenu(Of frmProcesaDatos)(Function(m) m.btnProcesaDatos)
         procesa.btnCapturar.PerformClick()
         Assert.Equal("100", procesa.txtOrden.Text)
         Assert.Equal({"P1", "P2"}, PagaresMostrados(procesa))
@@ -53,7 +48,7 @@ Public Class PruebasProcesa
         Pagares("100", "2-7", "P1", "P2")
         Pagares("100", "3-5", "P3")
         Sql("UPDATE Nomina SET Recepcion = 'SI' WHERE PAGARE = 'P1'")
-        Dim admin = ProcesaDelAdministrador()
+        Dim admin = DesdeMenu(Of frmProcesaDatos)(Function(m) m.btnProcesaDatos)
         Filtrar(admin, "100")
         Assert.Equal({"P1", "P2", "P3"}, PagaresMostrados(admin))
         Assert.Equal("Total registros encontrados: 3", admin.lblEncontrados.Text)
@@ -82,7 +77,7 @@ Public Class PruebasProcesa
     <Fact>
     Sub FiltrarOrdenInexistenteLoDice()
         Pagares("100", "1-9", "P1")
-        Dim procesa = ProcesaDelAdministrador()
+        Dim procesa = DesdeMenu(Of frmProcesaDatos)(Function(m) m.btnProcesaDatos)
         Filtrar(procesa, "10")
         Assert.Equal({"No existe la Orden!"}, Mensajes)
         Assert.Equal("", procesa.txtOrden.Text)
@@ -92,7 +87,7 @@ Public Class PruebasProcesa
     <Fact>
     Sub PagareBuscadoSeSeleccionaYElDesconocidoSeAvisa()
         Pagares("100", "1-9", "P1", "P2")
-        Dim procesa = ProcesaDelAdministrador()
+        Dim procesa = DesdeMenu(Of frmProcesaDatos)(Function(m) m.btnProcesaDatos)
         Filtrar(procesa, "100")
         BuscarPagare(procesa, "P2")
         Assert.Equal("P2", procesa.DataGridView1.SelectedRows.Cast(Of DataGridViewRow)().Single().Cells("pagare").Value)
