@@ -16,7 +16,7 @@ Public Class CD_conexion
                 MsgBox("Conectado", MsgBoxStyle.Information)
             End If
         Catch ex As Exception
-            MsgBox(ex, MsgBoxStyle.Information)
+            MsgBox(ex.ToString, MsgBoxStyle.Information)
         End Try
 
     End Sub
@@ -29,7 +29,7 @@ Public Class CD_conexion
                 MsgBox("Desconectado", MsgBoxStyle.Information)
             End If
         Catch ex As Exception
-            MsgBox(ex, MsgBoxStyle.Information)
+            MsgBox(ex.ToString, MsgBoxStyle.Information)
         End Try
 
     End Sub
@@ -55,6 +55,7 @@ Public Class CD_conexion
         Catch ex As Exception
             MsgBox(ex.ToString)
         End Try
+        cnn.Close()
         Return val
     End Function
 
@@ -71,6 +72,7 @@ Public Class CD_conexion
             Return dt
         Catch ex As Exception
             MessageBox.Show("Problemas al seleccionar")
+            cnn.Close()
             Return dt
         End Try
 
@@ -89,6 +91,7 @@ Public Class CD_conexion
         Catch ex As Exception
             MessageBox.Show("Problemas al seleccionar")
         End Try
+        cnn.Close()
         Return dt
     End Function
     Function Contar(query As String) As String
@@ -101,9 +104,11 @@ Public Class CD_conexion
             While dr.Read()
                 dt = dr(0).ToString()
             End While
+            cnn.Close()
             Return dt
         Catch ex As Exception
             MessageBox.Show("Problemas al seleccionar")
+            cnn.Close()
             Return dt
         End Try
     End Function
@@ -117,6 +122,7 @@ Public Class CD_conexion
             Return fila
         Catch ex As Exception
             MessageBox.Show("Problemas al actualizar")
+            cnn.Close()
             Return fila
         End Try
     End Function
@@ -138,6 +144,7 @@ Public Class CD_conexion
         Catch ex As Exception
             MsgBox(ex.ToString)
         End Try
+        cnn.Close()
         Return per
     End Function
 
@@ -151,6 +158,7 @@ Public Class CD_conexion
             Return fila
         Catch ex As Exception
             MessageBox.Show("Problemas al actualizar")
+            cnn.Close()
             Return fila
         End Try
     End Function
@@ -165,6 +173,7 @@ Public Class CD_conexion
             Return fila
         Catch ex As Exception
             MessageBox.Show("Problemas al actualizar")
+            cnn.Close()
             Return fila
         End Try
     End Function
@@ -184,6 +193,7 @@ Public Class CD_conexion
             MessageBox.Show("Problemas al seleccionar")
 
         End Try
+        cnn.Close()
         If (dt > 0) Then
             Return True
         Else
@@ -202,6 +212,7 @@ Public Class CD_conexion
         Catch ex As Exception
             MessageBox.Show("Problemas al seleccionar")
         End Try
+        cnn.Close()
         Return Convert.ToString(dt)
     End Function
 
@@ -215,6 +226,7 @@ Public Class CD_conexion
             Return fila
         Catch ex As Exception
             MessageBox.Show("Problemas al actualizar")
+            cnn.Close()
             Return fila
         End Try
     End Function

@@ -18,7 +18,8 @@ Public Class FrmCargarDatosSAC
             ruta = dlgArchivo.FileName
             sCon = objFile.FullName
 
-            Dim MyConString As String = "Provider = Microsoft.ACE.OLEDB.12.0;Data Source=" & sCon & ";Extended Properties ='Excel 8.0;HDR=YES';"
+            ' Excel 8.0 reads only the .xls format; an .xlsx workbook needs Excel 12.0 Xml.
+            Dim MyConString As String = "Provider = Microsoft.ACE.OLEDB.12.0;Data Source=" & sCon & ";Extended Properties ='" & If(objFile.Extension.ToLower() = ".xlsx", "Excel 12.0 Xml", "Excel 8.0") & ";HDR=YES';"
 
             Dim objConn As New OleDbConnection(MyConString)
             Try
@@ -34,7 +35,7 @@ Public Class FrmCargarDatosSAC
                 'Es decir la tabla ficticia dentro del DataSet
                 Me.DataGridView1.DataMember = "[Sheet$]"
             Catch ex As Exception
-                MsgBox("Error en el nombre de la hoja",
+                MsgBox("Error en el nombre de la hoja" & vbCrLf & ex.Message,
                         MsgBoxStyle.Information)
             End Try
             objConn.Close()
@@ -56,10 +57,10 @@ Public Class FrmCargarDatosSAC
             Dim cmd As New SqlCommand("INSERT INTO SAC_TMP (nsac, rutC, nomC, tiporeq, produc, tipoOp, DetalleOp, rutIng, nomIng, EtapaAct, fchInicioEtapa, fchPlazoGes, estadoCaraSLA, nomUnidad, codUnidad, fchReq, fchCompCli, EstadoCC, GerenciaRes, Subgerencia, UniResp, DeptoResp) VALUES (@parametro1,@parametro2,@parametro3,@parametro4,@parametro5,@parametro6,@parametro7,@parametro8,@parametro9,@parametro10,@parametro11,@parametro12,@parametro13,@parametro14,@parametro15,@parametro16,@parametro17,@parametro18,@parametro19,@parametro20,@parametro21,@parametro22)", cnn)
 
             cnn.Open()
+            cmd.Transaction = cnn.BeginTransaction()
             Dim row As New DataGridViewRow 'Representa una Fila del grilla
 
-            ' Each row is committed on its own, so rows inserted before a failing row stay in
-            ' SAC_TMP.
+            ' All rows go in one transaction, so after a failing row none stays in SAC_TMP.
             Try
                 For Each row In Me.DataGridView1.Rows
                     ' The same command is reused for every row. Without clearing, each row would
@@ -94,12 +95,14 @@ Public Class FrmCargarDatosSAC
                     cmd.Parameters.AddWithValue("@parametro22", Convert.ToString(row.cells(21).Value))
                     cmd.ExecuteNonQuery()
                 Next
+                cmd.Transaction.Commit()
                 ' Emptying the grid after success means a second click finds no rows and does not
                 ' insert the same data again.
                 DataGridView1.Columns.Clear()
                 MsgBox("Todos los datos fueron almacenados de manera Correcta!",
                         MsgBoxStyle.Information)
             Catch ex As Exception
+                cmd.Transaction.Rollback()
                 MsgBox(ex.ToString)
             End Try
 

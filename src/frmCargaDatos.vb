@@ -22,11 +22,12 @@ Public Class frmCargaDatos
             strpath = fiArchivo.FullName
 
             ' HDR=YES makes the first sheet row the column names that the insert reads later.
-            conection = New OleDbConnection("Provider = Microsoft.ACE.OLEDB.12.0;Data Source=" & strpath & ";Extended Properties ='Excel 8.0;HDR=YES';")
+            ' Excel 8.0 reads only the .xls format; an .xlsx workbook needs Excel 12.0 Xml.
+            conection = New OleDbConnection("Provider = Microsoft.ACE.OLEDB.12.0;Data Source=" & strpath & ";Extended Properties ='" & If(fiArchivo.Extension.ToLower() = ".xlsx", "Excel 12.0 Xml", "Excel 8.0") & ";HDR=YES';")
 
             Try
                 ' The sheet must be named Hoja1; any failure in this block shows the sheet-name
-                ' message.
+                ' message with its cause.
                 Dim oledaDatos As New OleDbDataAdapter("SELECT * FROM  [Hoja1$]", conection)
 
                 conection.Open()
@@ -36,7 +37,7 @@ Public Class frmCargaDatos
                 DataGridView1.DataMember = "[Hoja1$]"
 
             Catch ex As Exception
-                Call MsgBox("Error en el nombre de la hoja", MsgBoxStyle.Information)
+                Call MsgBox("Error en el nombre de la hoja" & vbCrLf & ex.Message, MsgBoxStyle.Information)
             End Try
 
             conection.Close()
@@ -58,11 +59,12 @@ Public Class frmCargaDatos
 
         'Abrimos conección a la base de datos
         conn.Open()
+        cmd.Transaction = conn.BeginTransaction()
 
         'Creamos un objeto fila tipo datagirdview
         Dim fila As New DataGridViewRow
-        ' Each row is inserted on its own with no transaction, so after an error the earlier rows
-        ' stay saved and the grid still holds every row.
+        ' All rows go in one transaction, so after an error no row stays saved and the grid still
+        ' holds every row to load again.
         Try
 
             'En este caso recorro todas las lineas de mi datagirdview
@@ -83,6 +85,7 @@ Public Class frmCargaDatos
                 'Ejecutamos el comando
                 cmd.ExecuteNonQuery()
             Next
+            cmd.Transaction.Commit()
             DataGridView1.Columns.Clear()
 
             'Se recorre todo el DataGridView.Y
@@ -92,6 +95,7 @@ Public Class frmCargaDatos
 
         Catch ex As Exception
             'Si hay error al registra lo muestro con un mensaje.
+            cmd.Transaction.Rollback()
             MsgBox((ex.ToString))     'Mensaje cuando un dato no se logro ingresar.
         End Try
 

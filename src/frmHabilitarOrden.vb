@@ -41,7 +41,7 @@ Public Class frmHabilitarOrden
         Catch ex As Exception
             MsgBox(ex.ToString)
         End Try
-
+        conex.Close()
 
     End Sub
 

@@ -3,8 +3,7 @@ Public Class frmLogin
     Private Sub btnIngresar_Click(sender As Object, e As EventArgs) Handles btnIngresar.Click
         Dim conexion As New CD_conexion
         If conexion.validar(txtRut.Text, txtPassword.Text) Then
-            ' validar deja abierta su conexión, así que el perfil se pide con otra instancia.
-            Dim perfil As String = New CD_conexion().perfil(txtRut.Text, txtPassword.Text)
+            Dim perfil As String = conexion.perfil(txtRut.Text, txtPassword.Text)
             Dim siguiente As Form
             If perfil = "Administrador" Then
                 Dim menu As New frmMenu

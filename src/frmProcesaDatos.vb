@@ -34,23 +34,23 @@ Public Class frmProcesaDatos
             Dim CD_conexion As New CD_conexion
 
             For Each fila As Object In DataGridView1.Rows
-                If fila.cells("recepcion").value Is "" Then
+                If Convert.ToString(fila.cells("recepcion").value) = "" Then
                 Else
                     ' The delivery field stores date and time as one text, "dd-MM-yyyy - HH:mm
                     ' tt", taken from the boxes filled at load.
                     sql = "UPDATE nomina SET recepcion = '" & Escapar(fila.cells("recepcion").value) & "',Fecha_Entrega_Despacho_GRC ='" & Escapar(txtFecha.Text) & " - " & Escapar(txtHora.Text) & "', Observacion = '" & Escapar(fila.Cells("Observacion").Value) & "' WHERE (orden = '" & Escapar(txtOrden.Text) & "' and pagare = '" & Escapar(fila.cells("pagare").value) & "')"
 
-                    CD_conexion.Actualizar(sql)
+                    ' A failed update keeps the order unreserved and the grid as it is, to save again.
+                    If CD_conexion.Actualizar(sql) = 0 Then Return
                 End If
             Next
 
         Catch excepcion As Exception
 
             MsgBox(excepcion.ToString())
+            Return
 
         End Try
-        ' This runs after the loop whether or not any update failed, because the Catch only shows
-        ' the message.
         reservarNomina()
         btnGuardar.Enabled = False
         ' Limpiar recounts the available orders and clears the grid for the next order.
@@ -128,10 +128,10 @@ Public Class frmProcesaDatos
     End Sub
 
     Private Sub txtPagare_LostFocus(sender As Object, e As EventArgs) Handles txtPagareCliente.LostFocus
-        buscarPagare()
         txtRutCliente.Text = ""
         txtObservacion.Text = ""
         ComboBox1.Text = "(Seleccionar...)"
+        buscarPagare()
 
     End Sub
     Private Sub reservarNomina()
@@ -190,14 +190,13 @@ Public Class frmProcesaDatos
 
         For Each row As DataGridViewRow In DataGridView1.Rows
 
-            ' Every row with this note number is updated; if several match, the last one stays
-            ' selected.
+            ' Every row with this note number is matched; if several match, the last one fills the
+            ' boxes and stays selected.
             If (txtPagareCliente.Text = row.Cells("pagare").Value) Then
-                ' The current status and remarks are written at lookup time, before the caller
-                ' resets those controls.
-                row.Cells("Recepcion").Value = ComboBox1.Text
+                ' The lookup shows the row's RUT, status and remarks; Confirmar writes them back.
+                ComboBox1.Text = Convert.ToString(row.Cells("Recepcion").Value)
                 txtRutCliente.Text = row.Cells("rut").Value
-                row.Cells("Observacion").Value = UCase(txtObservacion.Text)
+                txtObservacion.Text = Convert.ToString(row.Cells("Observacion").Value)
                 index = Convert.ToUInt16(row.Index)
                 encontrado = 1
                 txtObservacion.Enabled = True
@@ -274,7 +273,7 @@ Public Class frmProcesaDatos
     Private Function PendienteConfirmacion() As Integer
         Dim total As Integer
         For Each row As DataGridViewRow In DataGridView1.Rows
-            If (txtOrden.Text = row.Cells("orden").Value And row.Cells("recepcion").Value IsNot "") Then
+            If (txtOrden.Text = row.Cells("orden").Value And Convert.ToString(row.Cells("recepcion").Value) <> "") Then
                 total = total + 1
             End If
         Next

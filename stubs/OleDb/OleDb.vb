@@ -2,6 +2,8 @@
 ' (and Mono's System.Data.OleDb is not implemented). Only what the forms call: a connection to an
 ' Excel file (Data Source), and an adapter that fills a DataSet from "SELECT * FROM [Sheet$]",
 ' the first row giving the column names (HDR=YES). The reading is handed to ExcelDataReader.
+' As with the provider, Extended Properties 'Excel 8.0' reads only .xls files and 'Excel 12.0 Xml'
+' only .xlsx files.
 ' The program compiles this file only where the OS isn't Windows_NT.
 Imports System.Text.RegularExpressions
 Imports ExcelDataReader
@@ -10,9 +12,11 @@ Namespace Global.System.Data.OleDb
 
     Public Class OleDbConnection
         Friend ReadOnly Archivo As String
+        Friend ReadOnly Formato As String
 
         Sub New(cadena As String)
             Archivo = Regex.Match(cadena, "Data Source\s*=\s*([^;]+)", RegexOptions.IgnoreCase).Groups(1).Value.Trim()
+            Formato = Regex.Match(cadena, "Excel [\d.]+( Xml)?", RegexOptions.IgnoreCase).Value
         End Sub
 
         Sub Open()
@@ -34,7 +38,8 @@ Namespace Global.System.Data.OleDb
 
         ''' <summary>Adds the sheet as table <paramref name="tabla"/>; throws when the sheet is missing.</summary>
         Function Fill(dataSet As DataSet, tabla As String) As Integer
-            Using flujo = IO.File.OpenRead(conexion.Archivo), lector = ExcelReaderFactory.CreateReader(flujo)
+            Using flujo = IO.File.OpenRead(conexion.Archivo), lector = If(conexion.Formato = "Excel 8.0", ExcelReaderFactory.CreateBinaryReader(flujo),
+                    If(conexion.Formato.EndsWith("Xml"), ExcelReaderFactory.CreateOpenXmlReader(flujo), ExcelReaderFactory.CreateReader(flujo)))
                 Do
                     If String.Equals(lector.Name, hoja, StringComparison.OrdinalIgnoreCase) Then Return Leer(lector, dataSet.Tables.Add(tabla))
                 Loop While lector.NextResult()

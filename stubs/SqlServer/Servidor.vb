@@ -79,9 +79,11 @@ Public Module Servidor
         End SyncLock
     End Sub
 
-    ''' <summary>Rewrites the T-SQL that SQLite lacks: dbo., NEWID() and SELECT TOP n.</summary>
+    ''' <summary>Rewrites the T-SQL that SQLite lacks: dbo., NEWID(), SELECT TOP n and the length of VARCHAR(n).</summary>
     Public Function Traducir(sql As String) As String
         sql = Regex.Replace(sql, "\[?\bdbo\]?\.", "", RegexOptions.IgnoreCase)
+        ' SQL Server refuses a text longer than its column (String or binary data would be truncated).
+        If Regex.IsMatch(sql, "\bCREATE\s+TABLE\b", RegexOptions.IgnoreCase) Then sql = Regex.Replace(sql, "\b(\w+)\s+N?VARCHAR\s*\(\s*(\d+)\s*\)", "$0 CHECK (length($1) <= $2)", RegexOptions.IgnoreCase)
         sql = Regex.Replace(sql, "\bNEWID\s*\(\s*\)", "random()", RegexOptions.IgnoreCase)
         Dim top = Regex.Match(sql, "^(\s*SELECT\s+)TOP\s*\(?\s*(\d+)\s*\)?", RegexOptions.IgnoreCase)
         If top.Success Then

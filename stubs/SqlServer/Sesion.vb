@@ -4,6 +4,7 @@ Imports System.Net.Sockets
 
 Public Class Sesion
     Private ReadOnly red As NetworkStream
+    Private enTransaccion As Boolean
 
     Sub New(cliente As TcpClient)
         red = cliente.GetStream()
@@ -20,13 +21,15 @@ Public Class Sesion
                     Case &H12 : salida.PreLogin()
                     Case &H10 : salida.Login()
                     Case &H6 : salida.Done(-1, False, False, &H20)
-                    Case &H1, &H3
+                    Case &H1, &H3, &HE
                         Try
+                            Dim cabeceras = BitConverter.ToInt32(datos, 0)
                             If tipo = &H1 Then
-                                Dim cabeceras = BitConverter.ToInt32(datos, 0)
                                 Servidor.Ejecutar(Encoding.Unicode.GetString(datos, cabeceras, datos.Length - cabeceras), Nothing, salida)
-                            Else
+                            ElseIf tipo = &H3 Then
                                 Rpc(datos, salida)
+                            Else
+                                Transaccion(BitConverter.ToUInt16(datos, cabeceras), salida)
                             End If
                         Catch ex As Exception
                             salida = New TdsEscritor
@@ -37,7 +40,17 @@ Public Class Sesion
             Loop
         Catch ex As IOException
         End Try
+        ' As SQL Server does, a transaction left open by a client that has gone is rolled back.
+        If enTransaccion Then Servidor.Ejecutar("ROLLBACK", Nothing, New TdsEscritor())
         red.Close()
+    End Sub
+
+    ''' <summary>Transaction manager request: begin (5), commit (7) or rollback (8), on the one database.</summary>
+    Private Sub Transaccion(peticion As Integer, salida As TdsEscritor)
+        Servidor.Ejecutar(If(peticion = 5, "BEGIN", If(peticion = 7, "COMMIT", "ROLLBACK")), Nothing, New TdsEscritor())
+        enTransaccion = peticion = 5
+        salida.Transaccion(CByte(If(peticion = 5, 8, If(peticion = 7, 9, 10))))
+        salida.Done(-1, False, False)
     End Sub
 
     ''' <summary>Reads one message, joining its packets; Nothing when the client has gone.</summary>
@@ -152,6 +165,17 @@ Public Class TdsEscritor
                         t.Write(CByte(0))
                     End Sub)
         Done(-1, False, False)
+    End Sub
+
+    ''' <summary>ENVCHANGE of a transaction, descriptor 1: begin (8) gives it as the new value; commit (9) and rollback (10) as the old.</summary>
+    Public Sub Transaccion(tipo As Byte)
+        Token(&HE3, Sub(t)
+                        t.Write(tipo)
+                        If tipo <> 8 Then t.Write(CByte(0))
+                        t.Write(CByte(8))
+                        t.Write(1L)
+                        If tipo = 8 Then t.Write(CByte(0))
+                    End Sub)
     End Sub
 
     ''' <summary>COLMETADATA and ROW tokens: whole numbers as BIGINT, all else as NVARCHAR(MAX).</summary>

@@ -30,8 +30,26 @@ Public Class PruebasExcel
         Dim carga = DesdeMenu(Of frmCargaDatos)(Function(m) m.btnCargaDatos)
         Elegir("sac.xlsx")
         carga.btnImportar.PerformClick()
-        Assert.Equal({"Error en el nombre de la hoja"}, Mensajes)
+        Assert.Equal({"Error en el nombre de la hoja" & vbCrLf & "La hoja 'Hoja1$' no existe en el archivo."}, Mensajes)
         Assert.Equal(0, carga.DataGridView1.Rows.Count)
+    End Sub
+
+    <Fact>
+    Sub UnaFilaRechazadaNoDejaGuardadaNingunaDelArchivo()
+        Elegir("largo.xlsx")
+        Dim menu = ComoAdministrador()
+        menu.btnCargaDatos.PerformClick()
+        menu.btnCargarSAC.PerformClick()
+        Dim carga = Abiertos().OfType(Of frmCargaDatos)().Single()
+        carga.btnImportar.PerformClick()
+        carga.btnCargarDatos.PerformClick()
+        Assert.Equal(0, Sql("SELECT * FROM Nomina").Rows.Count)
+        Assert.Equal(2, carga.DataGridView1.Rows.Count)
+        Dim sac = Abiertos().OfType(Of FrmCargarDatosSAC)().Single()
+        sac.BtnImportar.PerformClick()
+        sac.BtnEnviar.PerformClick()
+        Assert.Equal(0, Sql("SELECT * FROM SAC_TMP").Rows.Count)
+        Assert.Equal(2, Mensajes.Where(Function(m) m.StartsWith("System.Data.SqlClient.SqlException")).Count())
     End Sub
 
     <Fact>

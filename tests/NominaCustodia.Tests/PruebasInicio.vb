@@ -47,6 +47,32 @@ Public Class PruebasInicio
     End Sub
 
     <Fact>
+    Sub ConexionSirveParaVariasConsultasSeguidas()
+        Sql("INSERT INTO usuarios VALUES ('1-9', 'admin', 'Ana', 'Administrador'); INSERT INTO Nomina_Disponible (orden, estado) VALUES ('100', 1)")
+        Pagares("100", "1-9", "P1")
+        Dim conexion As New CD_conexion
+        Assert.True(conexion.validar("1-9", "admin"))
+        Assert.Equal("Administrador", conexion.perfil("1-9", "admin"))
+        Assert.Equal("100", conexion.aleatorio("SELECT TOP 1 orden AS dato FROM Num_Orden ORDER BY NEWID()"))
+        Assert.Equal("1", conexion.Contar("SELECT COUNT(orden) FROM Num_Orden"))
+        Assert.True(conexion.buscarOrden("SELECT COUNT(orden) FROM Nomina WHERE orden = '100'"))
+        Assert.Equal("Administrador", conexion.tipoPerfil("SELECT perfil FROM usuarios WHERE rut = '1-9'"))
+        Assert.Equal(1, conexion.Seleccionar("SELECT * FROM Nomina").Rows.Count)
+        Assert.Empty(Mensajes)
+    End Sub
+
+    <Fact>
+    Sub AbrirSinServidorMuestraElError()
+        Dim configuracion = NominaCustodia.My.MySettings.Default
+        Dim cadena = configuracion.NominaConnectionString
+        configuracion("NominaConnectionString") = "Server=127.0.0.1,1;Database=Nomina;User Id=sa;Password=nomina;Connect Timeout=1"
+        Dim conexion As New CD_conexion
+        configuracion("NominaConnectionString") = cadena
+        conexion.Abrir()
+        Assert.StartsWith("System.Data.SqlClient.SqlException", Mensajes.Single())
+    End Sub
+
+    <Fact>
     Sub ConexionAbreInsertaModificaYCierraContraElMismoServidor()
         Dim conexion As New CD_conexion
         conexion.Abrir()

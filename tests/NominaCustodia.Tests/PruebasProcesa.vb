@@ -111,16 +111,36 @@ Public Class PruebasProcesa
         Next
         Dim fila = procesa.DataGridView1.Rows.Cast(Of DataGridViewRow)().Single(Function(r) r.Cells("pagare").Value = "P3")
         Assert.Equal({"SI", "SIN FIRMA P3"}, {fila.Cells("Recepcion").Value, fila.Cells("Observacion").Value})
+        ' Buscar de nuevo un pagaré ya confirmado no le cambia la recepción.
+        BuscarPagare(procesa, "P3")
+        Assert.Equal({"SI", "SIN FIRMA P3"}, {fila.Cells("Recepcion").Value, fila.Cells("Observacion").Value})
         Dim fecha = procesa.txtFecha.Text & " - " & procesa.txtHora.Text
 
         procesa.btnGuardar.PerformClick()
         Dim nomina = Sql("SELECT PAGARE, Recepcion, Observacion, Fecha_Entrega_Despacho_GRC, Usuario FROM Nomina WHERE Recepcion = 'SI' ORDER BY PAGARE")
         Assert.Equal({"P1", "SI", "SIN FIRMA P1", fecha, "2-7"}, nomina.Rows(0).ItemArray)
         Assert.Equal("SIN FIRMA P3", nomina.Rows(1)("Observacion"))
+        Assert.True(IsDBNull(Sql("SELECT Fecha_Entrega_Despacho_GRC FROM Nomina WHERE PAGARE = 'P2'").Rows(0)(0)))
         Dim orden = Sql("SELECT estado, fchReserva, usuario FROM Nomina_Disponible").Rows(0)
         Assert.Equal({2L, procesa.txtFecha.Text, "2-7"}, orden.ItemArray)
         Assert.Equal("Total de Ordenes disponibles: 0", procesa.lbltotal.Text)
         Assert.Equal(0, procesa.DataGridView1.Rows.Count)
         Assert.Equal("", procesa.txtOrden.Text)
+    End Sub
+
+    <Fact>
+    Sub GuardarConUnaFilaRechazadaNoReservaNiLimpiaLaOrden()
+        Pagares("100", "2-7", "P1", "P2")
+        Sql("INSERT INTO Nomina_Disponible (orden, estado) VALUES ('100', 1)")
+        Dim procesa = ComoUsuario()
+        procesa.btnCapturar.PerformClick()
+        BuscarPagare(procesa, "P2")
+        procesa.ComboBox1.Text = "NO"
+        procesa.txtObservacion.Text = New String("x"c, 501)
+        procesa.btnConfirmar.PerformClick()
+        procesa.btnGuardar.PerformClick()
+        Assert.Equal("Problemas al actualizar", Mensajes.Last())
+        Assert.Equal(1L, Sql("SELECT estado FROM Nomina_Disponible").Rows(0)(0))
+        Assert.Equal(2, procesa.DataGridView1.Rows.Count)
     End Sub
 End Class
