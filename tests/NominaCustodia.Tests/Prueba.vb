@@ -29,7 +29,7 @@ Public MustInherit Class Prueba
     End Sub
 
     Protected Shared Function Sql(consulta As String) As DataTable
-        Using conexion As New SqlConnection("Server=127.0.0.1;Database=Nomina;User Id=sa;Password=nomina")
+        Using conexion As New SqlConnection(NominaCustodia.My.MySettings.Default.NominaConnectionString)
             conexion.Open()
             Dim tabla As New DataTable
             tabla.Load(New SqlCommand(consulta, conexion).ExecuteReader())
