@@ -34,14 +34,14 @@ Public Class CD_conexion
 
     End Sub
 
-    Function validar(dato1 As String, dato2 As String) As Boolean
+    Function validar(rut As String, pw As String) As Boolean
         Dim val As Boolean
         Try
             cnn.Open()
             Dim query As String = "SELECT Count(nom) as Total  FROM usuarios WHERE (rut = @rut AND pw = @pw)"
             Dim cms As New SqlCommand(query, cnn)
-            cms.Parameters.AddWithValue("@rut", If(dato1, ""))
-            cms.Parameters.AddWithValue("@pw", If(dato2, ""))
+            cms.Parameters.AddWithValue("@rut", If(rut, ""))
+            cms.Parameters.AddWithValue("@pw", If(pw, ""))
             Dim dr As SqlDataReader = cms.ExecuteReader()
 
             While dr.Read()
@@ -78,7 +78,7 @@ Public Class CD_conexion
 
     End Function
     Function aleatorio(query As String) As String
-        Dim dt As String = ""
+        Dim dato As String = ""
 
         Try
             cnn.Open()
@@ -86,30 +86,30 @@ Public Class CD_conexion
             Dim dr As SqlDataReader = cms.ExecuteReader()
 
             While dr.Read()
-                dt = dr(0)
+                dato = dr(0)
             End While
         Catch ex As Exception
             MessageBox.Show("Problemas al seleccionar")
         End Try
         cnn.Close()
-        Return dt
+        Return dato
     End Function
     Function Contar(query As String) As String
-        Dim dt As String = ""
+        Dim dato As String = ""
         Try
             cnn.Open()
             Dim cms As New SqlCommand(query, cnn)
             Dim dr As SqlDataReader = cms.ExecuteReader()
 
             While dr.Read()
-                dt = dr(0).ToString()
+                dato = dr(0).ToString()
             End While
             cnn.Close()
-            Return dt
+            Return dato
         Catch ex As Exception
             MessageBox.Show("Problemas al seleccionar")
             cnn.Close()
-            Return dt
+            Return dato
         End Try
     End Function
     Function modificar(query As String) As Integer
@@ -126,14 +126,14 @@ Public Class CD_conexion
             Return fila
         End Try
     End Function
-    Function perfil(dato1 As String, dato2 As String) As String
+    Function perfil(rut As String, pw As String) As String
         Dim per As String = ""
         Try
             cnn.Open()
             Dim query As String = "SELECT perfil as Total  FROM usuarios WHERE (rut = @rut AND pw = @pw)"
             Dim cms As New SqlCommand(query, cnn)
-            cms.Parameters.AddWithValue("@rut", If(dato1, ""))
-            cms.Parameters.AddWithValue("@pw", If(dato2, ""))
+            cms.Parameters.AddWithValue("@rut", If(rut, ""))
+            cms.Parameters.AddWithValue("@pw", If(pw, ""))
             Dim dr As SqlDataReader = cms.ExecuteReader()
 
             While dr.Read()
@@ -179,14 +179,14 @@ Public Class CD_conexion
     End Function
 
     Function buscarOrden(query As String) As Boolean
-        Dim dt As Integer
+        Dim total As Integer
         Try
             cnn.Open()
             Dim cms As New SqlCommand(query, cnn)
             Dim dr As SqlDataReader = cms.ExecuteReader()
 
             While dr.Read()
-                dt = dr(0)
+                total = dr(0)
 
             End While
         Catch ex As Exception
@@ -194,26 +194,26 @@ Public Class CD_conexion
 
         End Try
         cnn.Close()
-        If (dt > 0) Then
+        If (total > 0) Then
             Return True
         Else
             Return False
         End If
     End Function
     Function tipoPerfil(query As String) As String
-        Dim dt As String = ""
+        Dim dato As String = ""
         Try
             cnn.Open()
             Dim cms As New SqlCommand(query, cnn)
             Dim dr As SqlDataReader = cms.ExecuteReader()
             While dr.Read()
-                dt = dr(0)
+                dato = dr(0)
             End While
         Catch ex As Exception
             MessageBox.Show("Problemas al seleccionar")
         End Try
         cnn.Close()
-        Return Convert.ToString(dt)
+        Return dato
     End Function
 
     Function Insertar(query As String) As Integer
