@@ -7,7 +7,7 @@ Public Class frmProcesaDatos
 
     End Sub
 
-    Private Sub frmUsuario_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub frmProcesaDatos_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         DataGridView1.DefaultCellStyle.ForeColor = Color.Red
         btnFiltrar.Enabled = True
         txtOrden.Enabled = True
@@ -27,8 +27,6 @@ Public Class frmProcesaDatos
 
     Private Sub btnGuardar_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnGuardar.Click
 
-
-        Dim filas As DataGridViewRow = New DataGridViewRow
         Dim sql As String
         Try
             Dim CD_conexion As New CD_conexion
@@ -82,7 +80,7 @@ Public Class frmProcesaDatos
 
     End Sub
 
-    Private Sub btnCapturar_Click_1(sender As Object, e As EventArgs) Handles btnCapturar.Click
+    Private Sub btnCapturar_Click(sender As Object, e As EventArgs) Handles btnCapturar.Click
         Dim cd As New CD_conexion
         ' Ordering by NEWID() picks one random order from the pending list.
         Dim consulta As String = "SELECT TOP 1 orden AS dato FROM Num_Orden ORDER BY NEWID()"
@@ -197,7 +195,7 @@ Public Class frmProcesaDatos
                 ComboBox1.Text = Convert.ToString(row.Cells("Recepcion").Value)
                 txtRutCliente.Text = row.Cells("rut").Value
                 txtObservacion.Text = Convert.ToString(row.Cells("Observacion").Value)
-                index = Convert.ToUInt16(row.Index)
+                index = row.Index
                 encontrado = 1
                 txtObservacion.Enabled = True
                 ComboBox1.Enabled = True
@@ -282,8 +280,8 @@ Public Class frmProcesaDatos
     End Function
     Private Function obtenerPerfil(rutEjecutivo As String) As String
         Dim cnn As New CD_conexion
-        Dim tipoPerfil As String = "SELECT perfil FROM usuarios WHERE rut LIKE '" & Escapar(EscaparLike(rutEjecutivo)) & "'"
-        Return cnn.tipoPerfil(tipoPerfil)
+        Dim consulta As String = "SELECT perfil FROM usuarios WHERE rut LIKE '" & Escapar(EscaparLike(rutEjecutivo)) & "'"
+        Return cnn.tipoPerfil(consulta)
     End Function
 
     Private Shared Function Escapar(valor As Object) As String
