@@ -14,12 +14,11 @@ Public Class FrmCargarDatosSAC
             Dim objFile As System.IO.FileInfo
             objFile = New System.IO.FileInfo(dlgArchivo.FileName)
 
-            Dim ruta, sCon As String
-            ruta = dlgArchivo.FileName
-            sCon = objFile.FullName
+            Dim ruta As String
+            ruta = objFile.FullName
 
             ' Excel 8.0 reads only the .xls format; an .xlsx workbook needs Excel 12.0 Xml.
-            Dim MyConString As String = "Provider = Microsoft.ACE.OLEDB.12.0;Data Source=" & sCon & ";Extended Properties ='" & If(objFile.Extension.ToLower() = ".xlsx", "Excel 12.0 Xml", "Excel 8.0") & ";HDR=YES';"
+            Dim MyConString As String = "Provider = Microsoft.ACE.OLEDB.12.0;Data Source=" & ruta & ";Extended Properties ='" & If(objFile.Extension.ToLower() = ".xlsx", "Excel 12.0 Xml", "Excel 8.0") & ";HDR=YES';"
 
             Dim objConn As New OleDbConnection(MyConString)
             Try
@@ -58,7 +57,7 @@ Public Class FrmCargarDatosSAC
 
             cnn.Open()
             cmd.Transaction = cnn.BeginTransaction()
-            Dim row As New DataGridViewRow 'Representa una Fila del grilla
+            Dim row As DataGridViewRow 'Representa una Fila del grilla
 
             ' All rows go in one transaction, so after a failing row none stays in SAC_TMP.
             Try

@@ -6,7 +6,7 @@ Public Class frmCargaDatos
 
     Private Sub btnImportar_Click(sender As Object, e As EventArgs) Handles btnImportar.Click
         Dim ofd As New OpenFileDialog
-        Dim conection As OleDbConnection
+        Dim conexion As OleDbConnection
         Dim dtsDatos As New DataSet
         Dim strpath As String
 
@@ -18,19 +18,18 @@ Public Class frmCargaDatos
 
             'Establecemos el path del archivo seleccionado para la conexión al archivo
             Dim fiArchivo As New IO.FileInfo(ofd.FileName)
-            Dim archivo As String = ofd.FileName
             strpath = fiArchivo.FullName
 
             ' HDR=YES makes the first sheet row the column names that the insert reads later.
             ' Excel 8.0 reads only the .xls format; an .xlsx workbook needs Excel 12.0 Xml.
-            conection = New OleDbConnection("Provider = Microsoft.ACE.OLEDB.12.0;Data Source=" & strpath & ";Extended Properties ='" & If(fiArchivo.Extension.ToLower() = ".xlsx", "Excel 12.0 Xml", "Excel 8.0") & ";HDR=YES';")
+            conexion = New OleDbConnection("Provider = Microsoft.ACE.OLEDB.12.0;Data Source=" & strpath & ";Extended Properties ='" & If(fiArchivo.Extension.ToLower() = ".xlsx", "Excel 12.0 Xml", "Excel 8.0") & ";HDR=YES';")
 
             Try
                 ' The sheet must be named Hoja1; any failure in this block shows the sheet-name
                 ' message with its cause.
-                Dim oledaDatos As New OleDbDataAdapter("SELECT * FROM  [Hoja1$]", conection)
+                Dim oledaDatos As New OleDbDataAdapter("SELECT * FROM  [Hoja1$]", conexion)
 
-                conection.Open()
+                conexion.Open()
                 oledaDatos.Fill(dtsDatos, "[Hoja1$]")
                 DataGridView1.DataSource = dtsDatos
                 ' DataMember must match the table name given to Fill.
@@ -40,7 +39,7 @@ Public Class frmCargaDatos
                 Call MsgBox("Error en el nombre de la hoja" & vbCrLf & ex.Message, MsgBoxStyle.Information)
             End Try
 
-            conection.Close()
+            conexion.Close()
 
         End If
         ' Runs even when the dialog is cancelled, so loading is enabled with no data; btnLimpiar
@@ -61,8 +60,6 @@ Public Class frmCargaDatos
         conn.Open()
         cmd.Transaction = conn.BeginTransaction()
 
-        'Creamos un objeto fila tipo datagirdview
-        Dim fila As New DataGridViewRow
         ' All rows go in one transaction, so after an error no row stays saved and the grid still
         ' holds every row to load again.
         Try
@@ -96,7 +93,7 @@ Public Class frmCargaDatos
         Catch ex As Exception
             'Si hay error al registra lo muestro con un mensaje.
             cmd.Transaction.Rollback()
-            MsgBox((ex.ToString))     'Mensaje cuando un dato no se logro ingresar.
+            MsgBox(ex.ToString)     'Mensaje cuando un dato no se logro ingresar.
         End Try
 
         'Cerramos conexión con la base de datos.
