@@ -18,7 +18,6 @@ Public Class frmHabilitarOrden
         ' other rows run the update but change nothing.
         Dim habilitar As New SqlCommand("UPDATE Nomina_Disponible SET estado = '1',fechaActivada = @parametro3 WHERE @parametro1 like '1' and orden like @parametro2", conex)
         conex.Open()
-        Dim ver As New DataGridViewRow
         Try
             If DataGridView1.Rows.Count = 0 Then
                 MsgBox("Sin Datos")
@@ -30,7 +29,7 @@ Public Class frmHabilitarOrden
                     habilitar.Parameters.AddWithValue("@parametro1", Convert.ToString(fila.cells("estado").value))
                     habilitar.Parameters.AddWithValue("@parametro2", Convert.ToString(fila.cells("orden").value))
                     ' The date goes as short-date text, not as a DateTime.
-                    habilitar.Parameters.AddWithValue("@parametro3", Convert.ToString(txtFechaActivada.Text))
+                    habilitar.Parameters.AddWithValue("@parametro3", txtFechaActivada.Text)
                     habilitar.ExecuteNonQuery()
                 Next
                 ' This empties the grid; Mostrar reloads it.
@@ -46,12 +45,12 @@ Public Class frmHabilitarOrden
     End Sub
 
     Private Sub MostrarNominas()
-        Dim conexio As New CD_conexion
+        Dim conexion As New CD_conexion
         Dim sSql As String
         ' Pending means estado is NULL. Enabling sets it to '1', which moves the order to the
         ' second list.
         sSql = "SELECT * FROM Nomina_Disponible where estado IS NULL"
-        DataGridView1.DataSource = conexio.Seleccionar(sSql)
+        DataGridView1.DataSource = conexion.Seleccionar(sSql)
         contarEncontrados()
     End Sub
 
@@ -98,9 +97,9 @@ Public Class frmHabilitarOrden
 
 
     Private Sub btnMostrarPendiente_Click(sender As Object, e As EventArgs) Handles btnMostrarPendientes.Click
-        Dim conexio As New CD_conexion
+        Dim conexion As New CD_conexion
         Dim sSql As String
         sSql = "Select * from nomina_disponible where estado = 1"
-        DataGridView2.DataSource = conexio.Seleccionar(sSql)
+        DataGridView2.DataSource = conexion.Seleccionar(sSql)
     End Sub
 End Class
