@@ -1,7 +1,7 @@
 Public Class frmDetalle
     Private Sub frmDetalle_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
         ' Disabled boxes still show any Text assigned from code.
-        DesactivarBotones()
+        DesactivarCampos()
     End Sub
 
     Private Sub BtnAplicar_Click(sender As System.Object, e As System.EventArgs) Handles BtnAplicar.Click
@@ -12,7 +12,7 @@ Public Class frmDetalle
     ''' <summary>
     ''' Locks only the five identification boxes; ComboBox1 and txtObs stay editable.
     ''' </summary>
-    Sub DesactivarBotones()
+    Sub DesactivarCampos()
         txtOrden.Enabled = False
         txtRut.Enabled = False
         txtCustomer.Enabled = False
