@@ -29,7 +29,7 @@ Public Class frmProcesaDatos
 
         Dim sql As String
         Try
-            Dim CD_conexion As New CD_conexion
+            Dim conexion As New CD_conexion
 
             For Each fila As Object In DataGridView1.Rows
                 If Convert.ToString(fila.cells("recepcion").value) = "" Then
@@ -39,7 +39,7 @@ Public Class frmProcesaDatos
                     sql = "UPDATE nomina SET recepcion = '" & Escapar(fila.cells("recepcion").value) & "',Fecha_Entrega_Despacho_GRC ='" & Escapar(txtFecha.Text) & " - " & Escapar(txtHora.Text) & "', Observacion = '" & Escapar(fila.Cells("Observacion").Value) & "' WHERE (orden = '" & Escapar(txtOrden.Text) & "' and pagare = '" & Escapar(fila.cells("pagare").value) & "')"
 
                     ' A failed update keeps the order unreserved and the grid as it is, to save again.
-                    If CD_conexion.Actualizar(sql) = 0 Then Return
+                    If conexion.Actualizar(sql) = 0 Then Return
                 End If
             Next
 
@@ -95,10 +95,10 @@ Public Class frmProcesaDatos
     End Sub
     Private Sub ListarNominasDisponibles()
 
-        Dim CD_conexion As New CD_conexion
+        Dim conexion As New CD_conexion
         Dim consulta As String
         consulta = "select COUNT (orden) as Total from dbo.Num_orden"
-        Dim dato As String = CD_conexion.Contar(consulta)
+        Dim dato As String = conexion.Contar(consulta)
         ' Convert.ToInt16 takes counts up to 32767; a larger count throws.
         Dim total As Integer = Convert.ToInt16(dato)
         lbltotal.Text = "Total de Ordenes disponibles: " & dato
